@@ -15,7 +15,7 @@ Public Class Main
 
     Sub Reload()
         On Error Resume Next
-        lbBlockedApplications.DataSource = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\DisallowRun\").GetValueNames
+        lbBlockedApplications.DataSource = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\DisallowRun").GetValueNames
     End Sub
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -48,7 +48,7 @@ Public Class Main
     End Sub
 
     Private Sub bUnblock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bUnblock.Click
-        Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\DisallowRun\", True)
+        Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\DisallowRun", True)
         If key IsNot Nothing Then
             If lbBlockedApplications.SelectedItem IsNot Nothing Then
                 key.DeleteValue(CStr(lbBlockedApplications.SelectedItem), False)
