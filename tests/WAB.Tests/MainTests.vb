@@ -4,7 +4,7 @@ Public Class MainTests
         Fresh("a.exe")
         LogIn("")
         Assert.Equal(1, Registry.CurrentUser.OpenSubKey(Explorer).GetValue("DisallowRun"))
-        Assert.Equal({"a.exe"}, Forms.Main.lbBlockedApplications.Items.Cast(Of String)())
+        AssertListed(Forms.Main, "a.exe")
         Assert.NotNull(Forms.Main.pbDev.Image)
     End Sub
 
@@ -22,8 +22,7 @@ Public Class MainTests
         Assert.False(main.bBlock.Enabled)
         main.tbApplicationExecutableName.Text = "calc.exe"
         main.bBlock.PerformClick()
-        Assert.Equal({"calc.exe", "notepad.exe"}, Blocked().OrderBy(Function(n) n))
-        Assert.Equal({"calc.exe", "notepad.exe"}, main.lbBlockedApplications.Items.Cast(Of String)().OrderBy(Function(n) n))
+        AssertListed(main, "calc.exe", "notepad.exe")
     End Sub
 
     <Fact>
@@ -36,11 +35,10 @@ Public Class MainTests
         main.lbBlockedApplications.SelectedItem = "a.exe"
         Assert.True(main.bUnblock.Enabled)
         main.bUnblock.PerformClick()
-        Assert.Equal({"b.exe"}, Blocked())
+        AssertListed(main, "b.exe")
         main.tbApplicationExecutableName.Text = "c.exe"
         main.bBlock.PerformClick()
-        Assert.Equal({"b.exe", "c.exe"}, Blocked().OrderBy(Function(n) n))
-        Assert.Equal({"b.exe", "c.exe"}, main.lbBlockedApplications.Items.Cast(Of String)().OrderBy(Function(n) n))
+        AssertListed(main, "b.exe", "c.exe")
     End Sub
 
     <Fact>
@@ -54,5 +52,11 @@ Public Class MainTests
         Assert.Equal({"Wrong Password!"}, LogIn(""))
         Assert.Empty(LogIn("n3w"))
         Assert.True(Forms.Main.Visible)
+    End Sub
+
+    ' The names are under DisallowRun and in Main's list, in any order.
+    Private Sub AssertListed(ByVal main As Global.WAB.Main, ByVal ParamArray names() As String)
+        Assert.Equal(names, Blocked().OrderBy(Function(n) n))
+        Assert.Equal(names, main.lbBlockedApplications.Items.Cast(Of String)().OrderBy(Function(n) n))
     End Sub
 End Class
