@@ -1,6 +1,6 @@
 Public Class PasswordTests
     <Fact>
-    Public Sub StartOpensAWindowAndKeepsRunning()
+    Public Sub BuiltProgramKeepsRunningAfterItsStart()
         Dim home As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         Dim start As New ProcessStartInfo("mono", """" & GetType(Global.WAB.Main).Assembly.Location & """") With {.UseShellExecute = False}
         start.EnvironmentVariables("HOME") = home
