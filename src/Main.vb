@@ -7,6 +7,7 @@ Public Class Main
         Dim bytHash() As Byte
         bytValue = System.Text.Encoding.ASCII.GetBytes(SourceText)
         bytHash = x.ComputeHash(bytValue)
+        x.Dispose()
         For Each b As Byte In bytHash
             Ret = Ret & b.ToString("x2")
         Next
@@ -25,7 +26,7 @@ Public Class Main
     End Sub
 
     Private Sub tbApplicationExecutableName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbApplicationExecutableName.TextChanged
-        If tbApplicationExecutableName.Text = "" Or lbBlockedApplications.Items.Contains(tbApplicationExecutableName.Text) Then
+        If tbApplicationExecutableName.Text.Trim = "" Or lbBlockedApplications.Items.Contains(tbApplicationExecutableName.Text.Trim) Then
             bBlock.Enabled = False
         Else
             bBlock.Enabled = True
@@ -67,8 +68,10 @@ Public Class Main
     Private Sub bChangePassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bChangePassword.Click
         TopMost = False
         Dim ambiguous As String = InputBox(vbNewLine & vbNewLine & vbNewLine & vbNewLine & "Enter new password:", "Password", "")
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\", "", GetMD5(ambiguous))
-        MsgBox("Remember your new password : " & Chr(34) & ambiguous & Chr(34) & vbNewLine & vbNewLine & "Because you will be unable to run the program even if you remove it and run it again.", MsgBoxStyle.Exclamation, "Warning!")
+        If ambiguous <> "" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\", "", GetMD5(ambiguous))
+            MsgBox("Remember your new password : " & Chr(34) & ambiguous & Chr(34) & vbNewLine & vbNewLine & "Because you will be unable to run the program even if you remove it and run it again.", MsgBoxStyle.Exclamation, "Warning!")
+        End If
         TopMost = True
     End Sub
 

@@ -7,6 +7,7 @@ Public Class Password
         Dim bytHash() As Byte
         bytValue = System.Text.Encoding.ASCII.GetBytes(SourceText)
         bytHash = x.ComputeHash(bytValue)
+        x.Dispose()
         For Each b As Byte In bytHash
             Ret = Ret & b.ToString("x2")
         Next

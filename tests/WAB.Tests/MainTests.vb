@@ -48,6 +48,8 @@ Public Class MainTests
         Dim warnings As List(Of String) = Answer(AddressOf Forms.Main.bChangePassword.PerformClick, "n3w")
         Assert.Contains("""n3w""", warnings.Single())
         Assert.Equal(Forms.Main.GetMD5("n3w"), StoredHash())
+        Assert.Empty(Answer(AddressOf Forms.Main.bChangePassword.PerformClick, ""))
+        Assert.Equal(Forms.Main.GetMD5("n3w"), StoredHash())
         Forms.Main.Close()
         Assert.Equal({"Wrong Password!"}, LogIn(""))
         Assert.Empty(LogIn("n3w"))
