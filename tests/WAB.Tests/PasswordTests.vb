@@ -27,10 +27,12 @@ Public Class PasswordTests
         Assert.True(program.Join(5000))
     End Sub
 
+    ' Waits until the program's thread has loaded and shown the form, as Mono's Form notes in shown_raised.
     Private Function WaitFor(Of T As Form)() As T
+        Dim shownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
         For i As Integer = 1 To 100
             Dim shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-            If shown IsNot Nothing AndAlso shown.IsHandleCreated Then Return shown
+            If shown IsNot Nothing AndAlso CBool(shownRaised.GetValue(shown)) Then Return shown
             Threading.Thread.Sleep(50)
         Next
         Throw New TimeoutException(GetType(T).Name)
