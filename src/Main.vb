@@ -67,10 +67,10 @@ Public Class Main
 
     Private Sub bChangePassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bChangePassword.Click
         TopMost = False
-        Dim ambiguous As String = InputBox(vbNewLine & vbNewLine & vbNewLine & vbNewLine & "Enter new password:", "Password", "")
-        If ambiguous <> "" Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\", "", GetMD5(ambiguous))
-            MsgBox("Remember your new password : " & Chr(34) & ambiguous & Chr(34) & vbNewLine & vbNewLine & "Because you will be unable to run the program even if you remove it and run it again.", MsgBoxStyle.Exclamation, "Warning!")
+        Dim newPassword As String = InputBox(vbNewLine & vbNewLine & vbNewLine & vbNewLine & "Enter new password:", "Password", "")
+        If newPassword <> "" Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\Explorer\", "", GetMD5(newPassword))
+            MsgBox("Remember your new password : " & Chr(34) & newPassword & Chr(34) & vbNewLine & vbNewLine & "Because you will be unable to run the program even if you remove it and run it again.", MsgBoxStyle.Exclamation, "Warning!")
         End If
         TopMost = True
     End Sub
